@@ -22,7 +22,7 @@ Public Class EntradaItemObj
     Private Sub EntradaItemObj_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         BorderStyle = Windows.Forms.BorderStyle.FixedSingle
-        AddBt2.PerformClick()
+        If AddBt2.Enabled Then AddBt2.PerformClick()
         ' When entradaType is False, the Add button stays disabled and rows come from AutoCheck
         ' instead.
         If entradaType = True Then
