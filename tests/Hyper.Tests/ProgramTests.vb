@@ -142,7 +142,8 @@ Public Class ProgramTests
         Dim m As Hyper.Main = Start()
         Dim seen As List(Of String) = Answer(Sub() m.AboutToolStripMenuItem.PerformClick())
         Assert.Equal({"Sobre"}, seen)
-        Assert.StartsWith("Hyper", Application.OpenForms.OfType(Of Hyper.Sobre)().Concat(
-                          {Global.Hyper.My.MyProject.Forms.Sobre}).First().Label1.Text)
+        Dim sobre As Hyper.Sobre = Global.Hyper.My.MyProject.Forms.Sobre
+        Assert.StartsWith("Hyper", sobre.Label1.Text)
+        Assert.False(sobre.Visible)
     End Sub
 End Class

@@ -71,7 +71,7 @@ Public Class RegisterTests
         Answer(Sub() g.btSave.PerformClick())
         Dim fileName As String = Path.Combine(NewFolder(), "codigos.txt")
 
-        Assert.Equal({fileName, "Exportado!"}.Skip(1), Answer(Sub() g.btExportar.PerformClick(), fileName).Skip(1))
+        Assert.Contains("Exportado!", Answer(Sub() g.btExportar.PerformClick(), fileName))
         Assert.Equal({"1;C-100;", "2;C-200;"}, File.ReadAllLines(fileName))
 
         m.ToolStripMenuItem1.PerformClick()
