@@ -4,16 +4,16 @@ Imports System.IO
 ''' Holds every register of the program and saves or loads them all to or from one binary file.
 ''' </summary>
 Public Class MasterControl
-    Public ControlUnidade As New BaseClassControl("Unidade", Me)
-    Public ControlCodigoCliente As New BaseClassControl("Código Cliente", Me)
-    Public ControlFornecedor As New BaseClassControl("Fornecedor", Me)
-    Public ControlAlmoxarifado As New BaseClassControl("Almoxarifado", Me)
-    Public ControlTipoEquipamento As New BaseClassControl("Tipo de Equipamento", Me)
-    Public ControlMaterial As New MaterialClassControl("Material", Me)
-    Public ControlMaterial_Item As New MaterialItemClassControl("Lote de Material", Me)
-    Public ControlEntradaMaterial As New EntradaClassControl("Entrada de Material", Me)
-    Public ControlMovimentMaterial As New MovimentClassControl("Movimentação de Material", Me)
-    Public ControlAplicMaterial As New AplicMatClassControl("Aplicação de Material", Me)
+    Public ReadOnly ControlUnidade As New BaseClassControl("Unidade", Me)
+    Public ReadOnly ControlCodigoCliente As New BaseClassControl("Código Cliente", Me)
+    Public ReadOnly ControlFornecedor As New BaseClassControl("Fornecedor", Me)
+    Public ReadOnly ControlAlmoxarifado As New BaseClassControl("Almoxarifado", Me)
+    Public ReadOnly ControlTipoEquipamento As New BaseClassControl("Tipo de Equipamento", Me)
+    Public ReadOnly ControlMaterial As New MaterialClassControl("Material", Me)
+    Public ReadOnly ControlMaterial_Item As New MaterialItemClassControl("Lote de Material", Me)
+    Public ReadOnly ControlEntradaMaterial As New EntradaClassControl("Entrada de Material", Me)
+    Public ReadOnly ControlMovimentMaterial As New MovimentClassControl("Movimentação de Material", Me)
+    Public ReadOnly ControlAplicMaterial As New AplicMatClassControl("Aplicação de Material", Me)
 
     ''' <summary>
     ''' The file that Save writes: the base file until another one is opened or saved as.
