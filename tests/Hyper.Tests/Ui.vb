@@ -89,11 +89,11 @@ Public Module Files
     ''' <summary>
     ''' Runs an export click. Under Mono the program's last step, Process.Start on the written file,
     ''' fails with Win32Exception since Mono has no file associations; the file is written before it.
+    ''' Returns the lines of the written file.
     ''' </summary>
     Public Function Export(ByVal click As Action, ByVal fileName As String) As List(Of String)
-        Dim seen As List(Of String) = Nothing
         Try
-            seen = Answer(click, fileName)
+            Answer(click, fileName)
         Catch ex As System.ComponentModel.Win32Exception
         End Try
         Return File.ReadAllLines(fileName).ToList()
