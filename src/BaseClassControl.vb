@@ -198,9 +198,9 @@ Public Class BaseClassControl
         If fs1.ShowDialog(Main) = Windows.Forms.DialogResult.OK Then
             Dim filename As String = fs1.FileName
 
-            ' Opened with append set to True, so the lines are added to the end of an existing
-            ' file. Each line has the form "ID;Description;".
-            Dim h As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(filename, True)
+            ' Opened with append set to False, so an existing file is replaced. Each line has the
+            ' form "ID;Description;".
+            Dim h As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(filename, False)
             For Each bo As BaseObj In p.Controls
                 h.WriteLine(bo.Item.Text & ";" & bo.Description.Text & ";")
             Next

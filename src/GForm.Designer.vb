@@ -91,6 +91,7 @@ Partial Class GForm
         '
         'Header
         '
+        Me.Header.AutoSize = True
         Me.Header.Location = New System.Drawing.Point(0, 28)
         Me.Header.Name = "Header"
         Me.Header.Size = New System.Drawing.Size(800, 23)

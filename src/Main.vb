@@ -243,8 +243,10 @@ Public Class Main
             Me.TelaInicialToolStripMenuItem.Checked = Not True
         Else
             ' If the user closed the start screen, or Close All closed it, the form is disposed
-            ' and Show fails. The catch then builds and attaches a fresh HelpBox.
+            ' and Show fails (Mono's Show may not, so a disposed form throws first). The catch
+            ' then builds and attaches a fresh HelpBox.
             Try
+                If ChildForm.IsDisposed Then Throw New ObjectDisposedException("HelpBox")
                 ChildForm.Show()
             Catch ex As Exception
                 ChildForm = New HelpBox

@@ -68,7 +68,7 @@ Public Class MasterControl
         Dim dialog As New OpenFileDialog
         dialog.Filter = "Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
         If dialog.ShowDialog(Main) = DialogResult.OK Then
-            ReadFromFile(dialog.FileName)
+            If Not ReadFromFile(dialog.FileName) Then MsgBox("Ops. Arquivo Base não foi Carregado!")
         End If
     End Sub
 End Class

@@ -619,9 +619,8 @@ Public Class MaterialClassControl
             Dim FileName As String = oDialog.FileName
 
             Dim NewFile As StreamWriter
-            ' The second argument appends, so exporting to an existing file adds lines after its
-            ' current content.
-            NewFile = My.Computer.FileSystem.OpenTextFileWriter(FileName, True)
+            ' The second argument is False, so exporting to an existing file replaces its content.
+            NewFile = My.Computer.FileSystem.OpenTextFileWriter(FileName, False)
 
             Dim c As Object
             For Each c In p.Controls

@@ -33,7 +33,7 @@ Public Module Data
         f.btAdd.PerformClick()
         Dim line As Hyper.EntradaItemObj = f.Panel3.Controls(0)
         line.MatDescription.Text = "Chapa"
-        ' Under Mono the line opens with one package row (its Load clicks Add once enabled).
+        line.AddBt2.PerformClick()
         Rows(line)(0).multiploEmbalagem.Text = multiple
         Rows(line)(0).qtdPalhetes.Text = pallets
         Return f

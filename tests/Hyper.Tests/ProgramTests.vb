@@ -89,6 +89,10 @@ Public Class ProgramTests
 
         Answer(Sub() m.OpenToolStripMenuItem.PerformClick(), chosen)
         Assert.Equal("KG", m.MasterControle.ControlMaterial.getElement(1).Und)
+
+        Dim text As String = Path.Combine(folder, "nota.txt")
+        File.WriteAllText(text, "oi")
+        Assert.Equal({"Ops. Arquivo Base não foi Carregado!"}, Answer(Sub() m.OpenToolStripMenuItem.PerformClick(), text).Skip(1))
     End Sub
 
     <Fact>
@@ -107,10 +111,13 @@ Public Class ProgramTests
         Assert.Contains(m.MdiChildren, Function(f) TypeOf f Is Hyper.HelpBox AndAlso f.Visible)
 
         ' Fechar todas closes the start screen; Tela Inicial then makes it anew.
+        m.UnidadeToolStripMenuItem.PerformClick()
         m.CloseAllToolStripMenuItem.PerformClick()
         Assert.Empty(m.MdiChildren)
         m.TelaInicialToolStripMenuItem.PerformClick()
         Assert.Contains(m.MdiChildren, Function(f) TypeOf f Is Hyper.HelpBox AndAlso f.Visible)
+        m.TelaInicialToolStripMenuItem.PerformClick()
+        Assert.DoesNotContain(m.MdiChildren, Function(f) TypeOf f Is Hyper.HelpBox AndAlso f.Visible)
 
         m.UnidadeToolStripMenuItem.PerformClick()
         m.CascadeToolStripMenuItem.PerformClick()

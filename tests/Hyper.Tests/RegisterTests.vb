@@ -70,6 +70,7 @@ Public Class RegisterTests
         AddRow(g, "C-200")
         Answer(Sub() g.btSave.PerformClick())
         Dim fileName As String = Path.Combine(NewFolder(), "codigos.txt")
+        File.WriteAllLines(fileName, {"9;Antigo;", "8;Velho;"})
 
         Assert.Contains("Exportado!", Answer(Sub() g.btExportar.PerformClick(), fileName))
         Assert.Equal({"1;C-100;", "2;C-200;"}, File.ReadAllLines(fileName))
@@ -159,6 +160,7 @@ Public Class RegisterTests
         m.MaterialToolStripMenuItem.PerformClick()
         Dim g As Hyper.GForm = Last(Of Hyper.GForm)()
         Dim fileName As String = Path.Combine(NewFolder(), "materiais.csv")
+        File.WriteAllLines(fileName, {"C-9;F-1;Antigo;Sul Metais;1;KG;"})
         Answer(Sub() g.btExportar.PerformClick(), fileName)
         Assert.Equal({"C-100;F-9;Chapa;Sul Metais;" & 2.5.ToString & ";KG;"}, File.ReadAllLines(fileName))
 
@@ -175,7 +177,12 @@ Public Class RegisterTests
     Public Sub EntradaList_ShowsEachReceipt_AndItsButtonOpensItReadOnly()
         Dim m As Hyper.Main = Start()
         Seed(m.MasterControle)
-        Answer(Sub() Receive(m, "50", "3"))
+        Dim receipt As Hyper.EntradaForm = FillReceipt(m, "50", "2")
+        Dim receiptLine As Hyper.EntradaItemObj = receipt.Panel3.Controls(0)
+        receiptLine.AddBt2.PerformClick()
+        Rows(receiptLine)(1).multiploEmbalagem.Text = "25"
+        Rows(receiptLine)(1).qtdPalhetes.Text = "1"
+        Answer(Sub() receipt.btSave.PerformClick())
         m.EntradaDeMatToolStripMenuItem.PerformClick()
         Dim row As Hyper.EntradaMaterialObj = Last(Of Hyper.GForm)().Panel1.Controls.Cast(Of Control).Single()
         Assert.Equal({"1", "Nota Fiscal", "Central"}, {row.Item.Text, row.Tipo.Text, row.Almo_Destino.Text})
@@ -185,8 +192,9 @@ Public Class RegisterTests
         Assert.Equal("Entrada de Materiais [ 1 ]", f.Text)
         Assert.False(f.ALMO.Enabled)
         Dim line As Hyper.EntradaItemObj = f.Panel3.Controls.Cast(Of Control).Single()
-        Assert.Equal({"Chapa", "50", "3", "150"}, {line.MatDescription.Text, Rows(line)(0).multiploEmbalagem.Text, Rows(line)(0).qtdPalhetes.Text, line.Total_Label.Text})
-        Assert.False(Rows(line)(0).Enabled)
+        Assert.Equal({"Chapa", "125"}, {line.MatDescription.Text, line.Total_Label.Text})
+        Assert.Equal({"50x2", "25x1"}, Rows(line).Select(Function(r) r.multiploEmbalagem.Text & "x" & r.qtdPalhetes.Text))
+        Assert.All(Rows(line), Sub(r) Assert.False(r.Enabled))
     End Sub
 
     <Fact>
@@ -205,7 +213,7 @@ Public Class RegisterTests
         Dim f As Hyper.MovForm = Last(Of Hyper.MovForm)()
         Assert.Equal("Movimentação de Materiais [ 1 ]", f.Text)
         Dim line As Hyper.EntradaItemObj = f.Panel3.Controls.Cast(Of Control).Single()
-        Assert.Equal({"50", "2", "100"}, {Rows(line)(0).multiploEmbalagem.Text, Rows(line)(0).qtdPalhetes.Text, line.Total_Label.Text})
+        Assert.Equal({"50", "2", "100"}, {Rows(line).Single().multiploEmbalagem.Text, Rows(line).Single().qtdPalhetes.Text, line.Total_Label.Text})
     End Sub
 
     <Fact>

@@ -26,6 +26,7 @@ Public Class ReportTests
         pick.OK_Button.PerformClick()
         Dim g As Hyper.GForm = Last(Of Hyper.GForm)()
         Assert.Equal("Estoque por Almoxarifado", g.Text)
+        Assert.All(g.Header.Controls.Cast(Of Control), Sub(h) Assert.InRange(h.Right, 0, g.Header.Width))
         Assert.Equal({"1:Chapa:Central:50", "1:Chapa:Obra:50"}, Quantities(g))
 
         Dim lines As List(Of String) = Export(Sub() g.btExportar.PerformClick(), Path.Combine(NewFolder(), "estoque.csv"))

@@ -57,7 +57,9 @@ Public Module Ui
                         If TypeOf nextAnswer Is String Then
                             queue.Dequeue()
                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = CStr(nextAnswer)
-                            buttons.First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                            ' Clicked after this tick, so that the next tick can answer the
+                            ' overwrite question that Save may ask.
+                            f.BeginInvoke(New Action(AddressOf buttons.First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick))
                         Else
                             buttons.First(Function(b) b.Text = "Cancel").PerformClick()
                         End If
