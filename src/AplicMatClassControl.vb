@@ -222,8 +222,9 @@ Public Class AplicMatClassControl
                     End If
 
                     ' Rows with a zero or negative multiple or pallet count pass validation but do
-                    ' not count as usable.
-                    If multiEmb > 0 And nPal > 0 Then
+                    ' not count as usable, except a counted zero in an inventory, which consumes
+                    ' all the stock.
+                    If multiEmb > 0 And (nPal > 0 Or (frm.inventario And nPal = 0)) Then
                         counterControls += 1
                     End If
                 Next
@@ -410,6 +411,7 @@ Public Class AplicMatClassControl
         childForm.MdiParent = f
         childForm.Text = "Aplicação de Materiais por Inventário"
         childForm.mControl = mControl
+        childForm.inventario = True
         AddHandler childForm.btAdd.Click, AddressOf FormAdd
         AddHandler childForm.btSave.Click, AddressOf FormSave_Inventario
         Head(childForm.Panel2)

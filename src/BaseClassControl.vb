@@ -214,8 +214,8 @@ Public Class BaseClassControl
         ops1.Filter = "Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
         If ops1.ShowDialog(Main) = Windows.Forms.DialogResult.OK Then
             Dim filename As String = ops1.FileName
-            ' The file is read as UTF-7.
-            Dim a As IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename, System.Text.Encoding.UTF7)
+            ' The file is read as UTF-8, as Exportar writes it.
+            Dim a As IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename, System.Text.Encoding.UTF8)
             Dim t As String
             Do
                 t = a.ReadLine

@@ -140,18 +140,43 @@ Public Class EntradaForm
         PrintPreviewDialog1.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' Items of Panel3 drawn on the earlier pages of the document being printed.
+    ''' </summary>
+    Private printedItems As Integer = 0
+
     Private Sub PrintDoc_PrintPage_1(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
         Dim PageTop As Double = e.MarginBounds.Top
         Dim PointY As Double = PageTop
         PointY = Me.PrintHeader(Me, New Point(0, PointY), e)
+        Dim firstY As Double = PointY
 
-        ' Every control in Panel3 must be an EntradaItemObj for the call to convert it.
+        ' Every control in Panel3 must be an EntradaItemObj for the call to convert it. An item
+        ' that would pass the bottom margin starts the next page, unless it is the first one here.
         For Each item As Control In Panel3.Controls
-            PointY = Me.PrintItem(item, New Point(0, PointY), e)
+            If Panel3.Controls.IndexOf(item) >= printedItems Then
+                If PointY > firstY And ItemBottom(e.Graphics, Function() Me.PrintItem(item, New Point(0, PointY), e)) > e.MarginBounds.Bottom Then
+                    e.HasMorePages = True
+                    Return
+                End If
+                PointY = Me.PrintItem(item, New Point(0, PointY), e)
+                printedItems += 1
+            End If
         Next
 
-        ' The whole entry is drawn as a single page.
         e.HasMorePages = False
+        printedItems = 0
 
     End Sub
+
+    ''' <summary>
+    ''' The Y that an item's print function returns, found by running it with everything clipped
+    ''' away. MovForm pages its items with it too.
+    ''' </summary>
+    Public Shared Function ItemBottom(ByVal g As Graphics, ByVal print As Func(Of Double)) As Double
+        Dim state As Drawing2D.GraphicsState = g.Save()
+        g.SetClip(Rectangle.Empty)
+        ItemBottom = print()
+        g.Restore(state)
+    End Function
 End Class

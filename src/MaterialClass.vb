@@ -405,9 +405,9 @@ Public Class MaterialClassControl
             Next
         Next
 
-        ' CoutError starts at 1. For each missing lookup, it drops by one only when QuestAndAdd
-        ' returns True, because a False result restores it. A single True result therefore brings
-        ' it to 0 and rejects the form.
+        ' CoutError starts at 1. For each missing lookup, it drops by one and is restored when
+        ' QuestAndAdd adds the missing record. A single declined addition therefore brings it to 0
+        ' and rejects the form.
         CoutError = 1
         For Each c In p.Controls
             Dim cMaterial As MaterialObj = c
@@ -423,21 +423,21 @@ Public Class MaterialClassControl
                 ' run when a later row returns early on empty fields.
                 If Not (mControl.ControlCodigoCliente.Exist(cMaterial.Codigo.Text)) Then
                     CoutError -= 1
-                    If Not (mControl.ControlCodigoCliente.QuestAndAdd(cMaterial.Codigo.Text)) Then
+                    If (mControl.ControlCodigoCliente.QuestAndAdd(cMaterial.Codigo.Text)) Then
                         CoutError += 1
                     End If
                 End If
 
                 If Not (mControl.ControlUnidade.Exist(cMaterial.Und.Text)) Then
                     CoutError -= 1
-                    If Not (mControl.ControlUnidade.QuestAndAdd(cMaterial.Und.Text)) Then
+                    If (mControl.ControlUnidade.QuestAndAdd(cMaterial.Und.Text)) Then
                         CoutError += 1
                     End If
                 End If
 
                 If Not (mControl.ControlFornecedor.Exist(cMaterial.Fornecedor.Text)) Then
                     CoutError -= 1
-                    If Not (mControl.ControlFornecedor.QuestAndAdd(cMaterial.Fornecedor.Text)) Then
+                    If (mControl.ControlFornecedor.QuestAndAdd(cMaterial.Fornecedor.Text)) Then
                         CoutError += 1
                     End If
                 End If
@@ -576,8 +576,8 @@ Public Class MaterialClassControl
         If oDialog.ShowDialog(Main) = DialogResult.OK Then
             Dim FileName As String = oDialog.FileName
 
-            ' The file is decoded as UTF-7.
-            ImportFile = My.Computer.FileSystem.OpenTextFileReader(FileName, Encoding.UTF7)
+            ' The file is decoded as UTF-8, as Exportar writes it.
+            ImportFile = My.Computer.FileSystem.OpenTextFileReader(FileName, Encoding.UTF8)
             Do
                 ' At end of file ReadLine returns Nothing. Split then throws, the empty Catch
                 ' absorbs it, and the loop condition ends the reading.

@@ -34,11 +34,11 @@ Public Class MaterialItemClass
     ''' consumption IDs, then the base class data last.
     ''' </summary>
     Public Overrides Function Read(ByVal reader As BinaryReader) As Boolean
-        _id_material = reader.ReadUInt32
-        _id_almoxarifado = reader.ReadUInt32
-        _qtd_inicial = reader.ReadUInt32
-        _qtd_atual = reader.ReadUInt32
-        _id_entrada = reader.ReadUInt32
+        _id_material = reader.ReadInt32
+        _id_almoxarifado = reader.ReadInt32
+        _qtd_inicial = reader.ReadInt32
+        _qtd_atual = reader.ReadInt32
+        _id_entrada = reader.ReadInt32
 
         _moviment_id.Clear()
         ' Each list is stored as a count followed by that many IDs, so two movements take 12
@@ -155,17 +155,22 @@ Public Class MaterialItemClass
     End Property
 
     ''' <summary>
-    ''' Looks the material up by its description, taken from Material, not by _id_material.
+    ''' Looks the material up by its description, taken from Material, not by _id_material. With no
+    ''' such material it gives Material's placeholder text.
     ''' </summary>
     Public ReadOnly Property Unidade As String
         Get
-            Return mControle.ControlMaterial.getElement(Material).Und
+            Dim mMaterial As MaterialClass = mControle.ControlMaterial.getElement(Material)
+            If IsNothing(mMaterial) Then Return "Objeto está nulo!"
+            Return mMaterial.Und
         End Get
     End Property
 
     Public ReadOnly Property CodigoCliente As String
         Get
-            Return mControle.ControlMaterial.getElement(Material).CodigoCliente
+            Dim mMaterial As MaterialClass = mControle.ControlMaterial.getElement(Material)
+            If IsNothing(mMaterial) Then Return "Objeto está nulo!"
+            Return mMaterial.CodigoCliente
         End Get
     End Property
 
@@ -221,8 +226,12 @@ Public Class MaterialItemClass
 
         For Each id As Integer In _moviment_id
             mov = mControle.ControlMovimentMaterial.getElement(id)
-            MsgBox("ID: " & id & " " & mov.Data & " " & mov.Description & " [" & mov.AlmoxarifadoOrigem _
-                   & " --> " & mov.AlmoxarifadoDestino & "]")
+            If IsNothing(mov) Then
+                MsgBox("ID: " & id & " Objeto é nulo!")
+            Else
+                MsgBox("ID: " & id & " " & mov.Data & " " & mov.Description & " [" & mov.AlmoxarifadoOrigem _
+                       & " --> " & mov.AlmoxarifadoDestino & "]")
+            End If
 
         Next
 

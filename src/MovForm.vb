@@ -2,6 +2,8 @@ Imports System.Drawing
 
 Public Class MovForm
     Public mControl As MasterControl
+    ' Set by AplicMatClassControl.AddForm_Inventario: its Validar then takes a counted zero as usable.
+    Public inventario As Boolean = False
 
     Private Sub MovForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ValueChanged does not fire for the initial date, so the picker's text is copied here
@@ -51,7 +53,13 @@ Public Class MovForm
     End Sub
 
     ''' <summary>
-    ''' The whole slip is drawn on a single page.
+    ''' Items of Panel3 drawn on the earlier pages of the document being printed.
+    ''' </summary>
+    Private printedItems As Integer = 0
+
+    ''' <summary>
+    ''' Each page has the header, then the items that fit above the bottom margin; an item taller
+    ''' than a page still gets a page of its own.
     ''' </summary>
     Private Sub PrintDoc_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
 
@@ -59,12 +67,21 @@ Public Class MovForm
         Dim nextY As Double = margin
         ' Each print function returns the Y where the next block starts.
         nextY = PrintHeader(Me, New Point(0, CInt(nextY)), e)
+        Dim firstY As Double = nextY
 
         For Each k As EntradaItemObj In Panel3.Controls
-            nextY = PrintItem(k, New Point(0, CInt(nextY)), e)
+            If Panel3.Controls.IndexOf(k) >= printedItems Then
+                If nextY > firstY And EntradaForm.ItemBottom(e.Graphics, Function() PrintItem(k, New Point(0, CInt(nextY)), e)) > e.MarginBounds.Bottom Then
+                    e.HasMorePages = True
+                    Return
+                End If
+                nextY = PrintItem(k, New Point(0, CInt(nextY)), e)
+                printedItems += 1
+            End If
         Next
 
         e.HasMorePages = False
+        printedItems = 0
     End Sub
 
     ''' <summary>

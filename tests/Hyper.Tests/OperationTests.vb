@@ -104,6 +104,10 @@ Public Class OperationTests
         Dim mc As Hyper.MasterControl = m.MasterControle
         Assert.Equal({1, 2}, mc.ControlAplicMaterial.getElement(1).ListaID_Itens)
         Assert.Equal({0, 0, 50}, mc.ControlMaterial_Item.Lista.Select(Function(l) l.Quantidade))
+
+        ' A count of zero consumes all that is left.
+        Assert.Empty(Answer(Sub() Send(Sub() m.AplicarInventárioToolStripMenuItem1.PerformClick(), "Prensa", "0")))
+        Assert.Equal({3}, mc.ControlAplicMaterial.getElement(2).ListaID_Itens)
     End Sub
 
     <Fact>
@@ -121,5 +125,22 @@ Public Class OperationTests
         AddHandler move.PrintDoc.PrintPage, Sub(s, e) pages += 1
         Answer(Sub() move.ToolStripButton1.PerformClick())
         Assert.Equal(2, pages)
+
+        ' Lines that pass the bottom margin go on to a second page, as the preview renders them.
+        m.ToolStripButton1.PerformClick()
+        Dim longReceipt As Hyper.EntradaForm = Last(Of Hyper.EntradaForm)()
+        m.ToolStripButton2.PerformClick()
+        Dim longMove As Hyper.MovForm = Last(Of Hyper.MovForm)()
+        For i As Integer = 1 To 60
+            longReceipt.btAdd.PerformClick()
+            longMove.btAdd.PerformClick()
+        Next
+        For Each doc As System.Drawing.Printing.PrintDocument In {longReceipt.PrintDoc, longMove.PrintDoc}
+            pages = 0
+            AddHandler doc.PrintPage, Sub(s, e) pages += 1
+            doc.PrintController = New System.Drawing.Printing.PreviewPrintController
+            doc.Print()
+            Assert.Equal(2, pages)
+        Next
     End Sub
 End Class

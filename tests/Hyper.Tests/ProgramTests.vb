@@ -81,14 +81,17 @@ Public Class ProgramTests
         Dim m As Hyper.Main = Start(folder)
         Seed(m.MasterControle)
         Dim chosen As String = Path.Combine(folder, "outro.bin")
+        m.MasterControle.ControlMaterial_Item.Add("Chapa", 50, "Central", 1)
+        m.MasterControle.ControlMaterial_Item.getElement(1).Quantidade = -50
         m.MasterControle.SaveToFile(chosen)
         m = Start(folder)
 
         Answer(Sub() m.OpenToolStripButton.PerformClick())
         Assert.Equal(0, m.MasterControle.ControlMaterial.Length)
 
-        Answer(Sub() m.OpenToolStripMenuItem.PerformClick(), chosen)
+        Assert.Empty(Answer(Sub() m.OpenToolStripMenuItem.PerformClick(), chosen).Skip(1))
         Assert.Equal("KG", m.MasterControle.ControlMaterial.getElement(1).Und)
+        Assert.Equal(-50, m.MasterControle.ControlMaterial_Item.getElement(1).Quantidade)
 
         Dim text As String = Path.Combine(folder, "nota.txt")
         File.WriteAllText(text, "oi")

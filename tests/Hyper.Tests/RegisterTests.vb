@@ -78,8 +78,11 @@ Public Class RegisterTests
         m.ToolStripMenuItem1.PerformClick()
         Dim equipamentos As Hyper.GForm = Last(Of Hyper.GForm)()
         Answer(Sub() equipamentos.btImportar.PerformClick(), fileName)
+        ' A UTF-8 file without a byte order mark, as most editors write it.
+        File.WriteAllLines(fileName, {"7;Prensa Hidráulica+;"})
+        Answer(Sub() equipamentos.btImportar.PerformClick(), fileName)
         Answer(Sub() equipamentos.btSave.PerformClick())
-        Assert.Equal({"1:C-100", "2:C-200"}, Records(m.MasterControle.ControlTipoEquipamento))
+        Assert.Equal({"1:C-100", "2:C-200", "3:Prensa Hidráulica+"}, Records(m.MasterControle.ControlTipoEquipamento))
     End Sub
 
     Private Function AddMaterial(ByVal g As Hyper.GForm, ByVal codigo As String, ByVal description As String, ByVal peso As String, ByVal und As String) As Hyper.MaterialObj
@@ -137,19 +140,19 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub Material_Validar_OffersAnUnknownClientCode_ThenSavesOnTheNextTry()
+    Public Sub Material_Validar_RefusesAnUnknownClientCodeThatIsNotAdded_AndSavesOnceItIs()
         Dim m As Hyper.Main = Start()
         Seed(m.MasterControle)
         m.MaterialToolStripMenuItem.PerformClick()
         Dim g As Hyper.GForm = Last(Of Hyper.GForm)()
         AddMaterial(g, "C-300", "Tubo", "4", "KG")
 
-        Dim seen As List(Of String) = Answer(Sub() g.btSave.PerformClick(), DialogResult.OK)
+        Dim seen As List(Of String) = Answer(Sub() g.btSave.PerformClick(), DialogResult.Cancel)
         Assert.Contains("C-300 não está cadastrado!", seen(0))
         Assert.Equal("Ocorreu alguns erros o formulário não será salvo!", seen(1))
-        Assert.True(m.MasterControle.ControlCodigoCliente.Exist("C-300"))
+        Assert.False(m.MasterControle.ControlMaterial.Exist("Tubo"))
 
-        Assert.Empty(Answer(Sub() g.btSave.PerformClick()))
+        Assert.Contains("C-300 não está cadastrado!", Answer(Sub() g.btSave.PerformClick(), DialogResult.OK).Single())
         Assert.Equal("C-300", m.MasterControle.ControlMaterial.getElement("Tubo").CodigoCliente)
     End Sub
 
@@ -171,6 +174,12 @@ Public Class RegisterTests
         Dim chapa As Hyper.MaterialClass = m.MasterControle.ControlMaterial.getElement("Chapa")
         Assert.Equal({"C-100", "F-9", "Sul Metais", "KG"}, {chapa.CodigoCliente, chapa.CodigoFornecedor, chapa.Fornecedor, chapa.Und})
         Assert.Equal(2.5, chapa.Peso)
+
+        ' A UTF-8 file without a byte order mark, as most editors write it.
+        File.WriteAllLines(fileName, {"C-100;F-9;Chapa Ação+Zinco;Sul Metais;3;KG;"})
+        Answer(Sub() g.btImportar.PerformClick(), fileName)
+        Answer(Sub() g.btSave.PerformClick())
+        Assert.True(m.MasterControle.ControlMaterial.Exist("Chapa Ação+Zinco"))
     End Sub
 
     <Fact>
