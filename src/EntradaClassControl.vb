@@ -12,22 +12,22 @@ Public Class EntradaClassControl
     ''' 1, and gaps left by removed entries are never reused.
     ''' </summary>
     Private Function getNewID() As Integer
-        Dim myc = 0
+        Dim maior = 0
         For Each i In Lista
-            If myc <= i.ID Then
-                myc = i.ID
+            If maior <= i.ID Then
+                maior = i.ID
             End If
         Next
-        Return myc + 1
+        Return maior + 1
     End Function
     ''' <summary>
     ''' Creates the receipt header and returns its new ID. FormSave uses that ID to link the pallet
     ''' items. An empty description is stored as a placeholder text.
     ''' </summary>
     Public Overloads Function Add(tipo As String, description As String, data As String, almoxarifado As String) As Integer
-        Dim myc As Integer = 0
-        myc = getNewID()
-        Dim item As New EntradaClass(myc, mControl())
+        Dim newID As Integer = 0
+        newID = getNewID()
+        Dim item As New EntradaClass(newID, mControl())
         item.Almoxarifado = almoxarifado
         item.Data = data
         item.Tipo = tipo
@@ -37,7 +37,7 @@ Public Class EntradaClassControl
             item.Description = description
         End If
         MyBase.Add(item)
-        Return myc
+        Return newID
     End Function
     Public Overrides Function Write(writer As System.IO.BinaryWriter) As Boolean
         ' The count is written before the entries. Read depends on this order to know how many
@@ -53,7 +53,7 @@ Public Class EntradaClassControl
     Public Overrides Function Read(reader As System.IO.BinaryReader) As Boolean
         Clear()
         Dim len As Integer = reader.ReadInt32()
-        For myc = 0 To len - 1
+        For i = 0 To len - 1
             Add(New EntradaClass(0, mControl()))
         Next
         IOFunction(Function(c As EntradaClass) c.Read(reader))
@@ -108,14 +108,14 @@ Public Class EntradaClassControl
         ' Every control in Panel3 must be an EntradaItemObj, or the cast fails. Blank descriptions
         ' are counted too, so two empty rows are refused as duplicates.
         For Each i As EntradaItemObj In f.Panel3.Controls
-            Dim bb As Boolean = True
+            Dim addItem As Boolean = True
             For Each it In lst
                 If it.description = i.MatDescription.Text Then
                     it.cout += 1
-                    bb = False
+                    addItem = False
                 End If
             Next
-            If bb Then
+            If addItem Then
                 lst.Add(New itDis(i.MatDescription.Text))
             End If
         Next
@@ -136,23 +136,23 @@ Public Class EntradaClassControl
                     Return False
                 End If
                 For Each pl As UserControl1 In i.Panel1.Controls
-                    Dim vl1 As Integer = 0
+                    Dim multiplo As Integer = 0
                     Try
-                        vl1 = Convert.ToInt32(pl.multiploEmbalagem.Text)
+                        multiplo = Convert.ToInt32(pl.multiploEmbalagem.Text)
                     Catch ex As Exception
                         MsgBox("Erro no item: " + i.MatDescription.Text + vbNewLine + "Campos multiplo de embalagem inválido!")
                         Return False
                     End Try
-                    Dim vl2 As Integer = 0
+                    Dim palhetes As Integer = 0
                     Try
-                        vl2 = Convert.ToInt32(pl.qtdPalhetes.Text)
+                        palhetes = Convert.ToInt32(pl.qtdPalhetes.Text)
                     Catch ex As Exception
                         MsgBox("Erro no item: " + i.MatDescription.Text + vbNewLine + "Campos quantidade de palhetes inválido!")
                         Return False
                     End Try
                     ' Any text that does not parse stops validation. Rows with a zero or negative
                     ' value pass but are not counted.
-                    If vl1 > 0 And vl2 > 0 Then
+                    If multiplo > 0 And palhetes > 0 Then
                         c += 1
                     End If
                 Next
@@ -184,7 +184,7 @@ Public Class EntradaClassControl
                     If Convert.ToInt32(pl.multiploEmbalagem.Text) > 0 And Convert.ToInt32(pl.qtdPalhetes.Text) > 0 Then
                         ' Creates one material item per pallet. Three pallets with a multiple of
                         ' 50 make three items of 50 each, and each ID is added to the receipt.
-                        For myz = 0 To Convert.ToInt32(pl.qtdPalhetes.Text) - 1
+                        For i = 0 To Convert.ToInt32(pl.qtdPalhetes.Text) - 1
                             Dim elementID As Integer = 0
                             elementID = mControl().ControlMaterial_Item.Add(it.MatDescription.Text, Convert.ToInt32(pl.multiploEmbalagem.Text), f.ALMO.Text, codigoEntrada)
                             mControl().ControlEntradaMaterial.getElement(codigoEntrada).Add(elementID)

@@ -136,8 +136,8 @@ Public Class EntradaItemObj
 
                     ' The choices run from 0 to qtd inclusive, so the pallet count can be lowered
                     ' but not raised above what the stock holds.
-                    For zxc As Integer = 0 To im.qtd
-                        myobj.qtdPalhetes.Items.Add(zxc.ToString)
+                    For n As Integer = 0 To im.qtd
+                        myobj.qtdPalhetes.Items.Add(n.ToString)
 
                     Next
                     myobj.Unidade.Text = UndText.Text

@@ -71,13 +71,13 @@ Public Class FiltrarForm
                     For Each item In element.ListaID_Itens
                         Dim mat As MaterialItemClass = mControl.ControlMaterial_Item.getElement(item)
                         Dim check As Boolean = True
-                        For Each owo In mItens
+                        For Each total In mItens
                             ' Totals are keyed by the pair of material id and warehouse id. A
                             ' match adds the quantity to that entry, and a new entry is added only
                             ' when none matches. For example, items of 5 and 3 of one material in
                             ' one warehouse give one row of 8.
-                            If owo.id = mat.ID_Material And owo.id_almo = mat.ID_Almoxarifado Then
-                                owo.qtd += mat.QuantidadeInicial
+                            If total.id = mat.ID_Material And total.id_almo = mat.ID_Almoxarifado Then
+                                total.qtd += mat.QuantidadeInicial
                                 check = False
                             End If
                         Next
@@ -138,8 +138,8 @@ Public Class FiltrarForm
             fileWriter.WriteLine("Codigo Cliente;Código Fornecedor;Descrição;Fornecedor;Quantidade;Unidade;Almoxarifado;")
             ' Every control in the panel is cast to MaterialObj_Item, so the panel must hold only
             ' these rows.
-            For Each bg As MaterialObj_Item In tForm.Panel1.Controls
-                fileWriter.WriteLine(bg.Codigo.Text & ";" & bg.FCodigo.Text & ";" & bg.Description.Text & ";" & bg.Fornecedor.Text & ";" & bg.Qtd.Text & ";" & bg.Und.Text & ";" & bg.Almo.Text & ";")
+            For Each row As MaterialObj_Item In tForm.Panel1.Controls
+                fileWriter.WriteLine(row.Codigo.Text & ";" & row.FCodigo.Text & ";" & row.Description.Text & ";" & row.Fornecedor.Text & ";" & row.Qtd.Text & ";" & row.Und.Text & ";" & row.Almo.Text & ";")
             Next
             fileWriter.Close()
 
@@ -158,9 +158,9 @@ Public Class FiltrarForm
                     For Each item In element.ListaID_Itens
                         Dim mat As MaterialItemClass = mControl.ControlMaterial_Item.getElement(item)
                         Dim check As Boolean = True
-                        For Each owo In mItens
-                            If owo.id = mat.ID_Material And owo.id_almo = mat.ID_Almoxarifado Then
-                                owo.qtd += mat.QuantidadeInicial
+                        For Each total In mItens
+                            If total.id = mat.ID_Material And total.id_almo = mat.ID_Almoxarifado Then
+                                total.qtd += mat.QuantidadeInicial
                                 check = False
                             End If
                         Next
