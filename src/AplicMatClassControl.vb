@@ -251,8 +251,8 @@ Public Class AplicMatClassControl
             Return False
         End If
 
-        Dim checked As Integer = 0
-        checked = Add(frm.tipoEntrada.Text, frm.Data.Text, frm.Almo_Origem.Text, frm.Almo_Destino.Text)
+        Dim idAplicacao As Integer = 0
+        idAplicacao = Add(frm.tipoEntrada.Text, frm.Data.Text, frm.Almo_Origem.Text, frm.Almo_Destino.Text)
 
         For Each item As EntradaItemObj In frm.Panel3.Controls
             If Not item.MatDescription.Text = "" Then
@@ -272,8 +272,8 @@ Public Class AplicMatClassControl
                                                                             frm.Almo_Origem.Text, frm.Almo_Destino.Text)
                             ' Links both ways: the application lists the item ID, and the item
                             ' records the application as consumption.
-                            mControl.ControlAplicMaterial.getElement(checked).Add(itemID)
-                            mControl.ControlMaterial_Item.getElement(itemID).Add_Consumo(checked)
+                            mControl.ControlAplicMaterial.getElement(idAplicacao).Add(itemID)
+                            mControl.ControlMaterial_Item.getElement(itemID).Add_Consumo(idAplicacao)
                         Next
                     End If
                 Next
@@ -298,8 +298,8 @@ Public Class AplicMatClassControl
             Return False
         End If
 
-        Dim checked As Integer = 0
-        checked = Add(frm.tipoEntrada.Text, frm.Data.Text, frm.Almo_Origem.Text, frm.Almo_Destino.Text)
+        Dim idAplicacao As Integer = 0
+        idAplicacao = Add(frm.tipoEntrada.Text, frm.Data.Text, frm.Almo_Origem.Text, frm.Almo_Destino.Text)
 
         For Each item As EntradaItemObj In frm.Panel3.Controls
             If Not item.MatDescription.Text = "" Then
@@ -310,13 +310,13 @@ Public Class AplicMatClassControl
                     multiEmb = Convert.ToInt32(ctrlItem.multiploEmbalagem.Text)
                     If multiEmb > 0 Then
 
-                        Dim proxPal As Integer = 0
+                        Dim palEstoque As Integer = 0
 
                         ' The last entry of the pallet list is read as the stock on hand.
                         ' Conversion throws if that entry is not numeric.
-                        proxPal = Convert.ToInt32(ctrlItem.qtdPalhetes.Items(ctrlItem.qtdPalhetes.Items.Count - 1).ToString)
+                        palEstoque = Convert.ToInt32(ctrlItem.qtdPalhetes.Items(ctrlItem.qtdPalhetes.Items.Count - 1).ToString)
 
-                        nPal = proxPal - CDbl(ctrlItem.qtdPalhetes.Text)
+                        nPal = palEstoque - CDbl(ctrlItem.qtdPalhetes.Text)
 
                         ' A count equal to or above the last listed value makes nPal zero or
                         ' negative, so nothing is applied for that row.
@@ -325,8 +325,8 @@ Public Class AplicMatClassControl
                             itemID = mControl.ControlMaterial_Item.aplicMat(item.MatDescription.Text, _
                                                                             Convert.ToInt32(ctrlItem.multiploEmbalagem.Text), _
                                                                             frm.Almo_Origem.Text, frm.Almo_Destino.Text)
-                            mControl.ControlAplicMaterial.getElement(checked).Add(itemID)
-                            mControl.ControlMaterial_Item.getElement(itemID).Add_Consumo(checked)
+                            mControl.ControlAplicMaterial.getElement(idAplicacao).Add(itemID)
+                            mControl.ControlMaterial_Item.getElement(itemID).Add_Consumo(idAplicacao)
                         Next
                     End If
                 Next

@@ -210,11 +210,11 @@ Public Class EntradaClass
         For Each i As Integer In _itens
             Dim m As MaterialItemClass = mControle.ControlMaterial_Item.getElement(i)
             Dim isNewMat As Boolean = True
-            For Each Painel As EntradaItemObj In f.Panel3.Controls
-                If Painel.MatDescription.Text = m.Material Then
+            For Each entradaItem As EntradaItemObj In f.Panel3.Controls
+                If entradaItem.MatDescription.Text = m.Material Then
                     isNewMat = False
                     Dim isNewEmb As Boolean = True
-                    For Each pn As UserControl1 In Painel.Panel1.Controls
+                    For Each pn As UserControl1 In entradaItem.Panel1.Controls
                         ' Package sizes are matched by their text.
                         If pn.multiploEmbalagem.Text = m.QuantidadeInicial.ToString Then
                             Dim v As Integer = 0
@@ -231,16 +231,16 @@ Public Class EntradaClass
                         v2.multiploEmbalagem.Text = m.QuantidadeInicial.ToString
                         v2.Unidade.Text = m.Unidade
 
-                        Painel.Panel1.Controls.Add(v2)
+                        entradaItem.Panel1.Controls.Add(v2)
                         ' FormAddSubItem is attached to btAtualizar when the row is created, so
                         ' this click also lays out Panel3 again.
-                        Painel.btAtualizar.PerformClick()
+                        entradaItem.btAtualizar.PerformClick()
                         f.Organizar(f.Panel3)
                         isNewEmb = False
                     End If
                 End If
                 ' Runs for every material row on every item, not only for the matching one.
-                Painel.SomarTotal()
+                entradaItem.SomarTotal()
             Next
             If isNewMat Then
                 Dim a As New EntradaItemObj

@@ -106,16 +106,16 @@ Public Class HelpFilter
         Dim DialogS As New SaveFileDialog
         DialogS.Filter = "CSV Files (*.csv)|*.csv|All Files (*.*)|*.*"
         If DialogS.ShowDialog(Main) = Windows.Forms.DialogResult.OK Then
-            Dim collum As String
+            Dim FileName As String
 
-            collum = DialogS.FileName
+            FileName = DialogS.FileName
             ' The writer below opens in append mode, so the old file is deleted first to keep
             ' earlier rows out of the export.
-            If System.IO.File.Exists(collum) = True Then
-                System.IO.File.Delete(collum)
+            If System.IO.File.Exists(FileName) = True Then
+                System.IO.File.Delete(FileName)
             End If
 
-            Dim objWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(collum, True)
+            Dim objWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FileName, True)
             ' The header has 12 columns and each row also ends with a semicolon. The
             ' document-specific part of a row must fill exactly six columns to stay aligned with
             ' it.
@@ -150,7 +150,7 @@ Public Class HelpFilter
             objWriter.Close()
             MsgBox("Exportado!")
             ' Opens the exported file with whatever program the system associates with it.
-            System.Diagnostics.Process.Start(collum)
+            System.Diagnostics.Process.Start(FileName)
         End If
         ' The totals are emptied after export, whether or not a file was saved.
         Clear()

@@ -25,8 +25,8 @@ Public Class MaterialItemClass
         _moviment_id.Add(id_mat_mov)
     End Sub
 
-    Sub Add_Consumo(ByVal id_mat_mov As Integer)
-        _consumo_id.Add(id_mat_mov)
+    Sub Add_Consumo(ByVal id_consumo As Integer)
+        _consumo_id.Add(id_consumo)
     End Sub
 
     ''' <summary>

@@ -89,8 +89,8 @@ Public Class MovForm
     ''' </summary>
     Function PrintHeader(ByVal item As MovForm, ByVal pos As Point, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Double
 
-        Dim Label As Font = New Font("Arial", 10)
-        Dim labelPen As Pen = New Pen(Color.Black)
+        Dim lineFont As Font = New Font("Arial", 10)
+        Dim linePen As Pen = New Pen(Color.Black)
         Dim margin As Double = e.MarginBounds.Left
         Dim marginRight As Double = e.MarginBounds.Right
 
@@ -100,32 +100,32 @@ Public Class MovForm
 
         ' draw header line
         nextY = pos.Y
-        e.Graphics.DrawLine(labelPen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
+        e.Graphics.DrawLine(linePen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
         ' offset a little before printing text
         nextY += 2
 
         ' draw header text
         str = item.tipoEntrada.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
-        nextY += Label.GetHeight(e.Graphics) + 2
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        nextY += lineFont.GetHeight(e.Graphics) + 2
 
         str = "Data: " & item.Data.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
-        nextY += Label.GetHeight(e.Graphics)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        nextY += lineFont.GetHeight(e.Graphics)
 
-        Label = New Font("Arial", 8)
+        lineFont = New Font("Arial", 8)
 
         str = "Almoxaridado de Origem: " & item.Almo_Origem.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
-        nextY += Label.GetHeight(e.Graphics)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        nextY += lineFont.GetHeight(e.Graphics)
 
         str = "Almoxaridado de Destino: " & item.Almo_Destino.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
-        nextY += Label.GetHeight(e.Graphics)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        nextY += lineFont.GetHeight(e.Graphics)
 
         nextY += 6
         Return nextY
@@ -137,8 +137,8 @@ Public Class MovForm
     ''' </summary>
     Function PrintItem(ByVal item As EntradaItemObj, ByVal pos As Point, ByVal e As System.Drawing.Printing.PrintPageEventArgs) As Double
 
-        Dim Label As Font = New Font("Arial", 10)
-        Dim labelPen As Pen = New Pen(Color.Black)
+        Dim lineFont As Font = New Font("Arial", 10)
+        Dim linePen As Pen = New Pen(Color.Black)
         Dim margin As Double = e.MarginBounds.Left
         Dim marginRight As Double = e.MarginBounds.Right
         Dim PaperX As Double = e.PageSettings.PaperSize.Width
@@ -149,42 +149,42 @@ Public Class MovForm
 
         ' draw header line
         nextY = pos.Y
-        e.Graphics.DrawLine(labelPen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
+        e.Graphics.DrawLine(linePen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
         ' offset a little before printing text
         nextY += 2
 
         ' draw header text
         str = item.CodText.Text & " - " & item.MatDescription.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
-        nextY += Label.GetHeight(e.Graphics)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        nextY += lineFont.GetHeight(e.Graphics)
 
-        Label = New Font("Arial", 8)
+        lineFont = New Font("Arial", 8)
 
         ' Each UserControl1 is one packaging row, with columns at the left margin plus 0, 200, 400
         ' and 480.
         For Each k As UserControl1 In item.Panel1.Controls
             nextY += 4
             str = "Múltipo de Embalagem: " & k.multiploEmbalagem.Text
-            e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), New StringFormat())
 
             str = "Qtd. de Palhetes: " & k.qtdPalhetes.Text
-            e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin + 200), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin + 200), CSng(nextY), New StringFormat())
 
             str = "Total: " & k.TextBox1.Text
-            e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin + 400), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin + 400), CSng(nextY), New StringFormat())
 
             str = k.Unidade.Text
-            e.Graphics.DrawString(str, Label, System.Drawing.Brushes.Black, CSng(margin + 480), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin + 480), CSng(nextY), New StringFormat())
 
-            nextY += Label.GetHeight(e.Graphics)
+            nextY += lineFont.GetHeight(e.Graphics)
         Next
 
 
         ' draw line
         nextY += 2
 
-        e.Graphics.DrawLine(labelPen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
+        e.Graphics.DrawLine(linePen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
         Return nextY
     End Function
 

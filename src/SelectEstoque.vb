@@ -107,22 +107,22 @@ Public Class SelectEstoque
         ' Row numbering restarts at 1 for each location.
         Dim cont As Integer = 1
         For Each c As mItem In Lista
-            Dim a As String = mControl.ControlAlmoxarifado.getElement(c.id_almo).Description
+            Dim nAlmo As String = mControl.ControlAlmoxarifado.getElement(c.id_almo).Description
             ' Locations are matched by description text, not id.
-            If a = almo Then
-                Dim btnBox As New MaterialObj_Item
-                btnBox.Description.Text = mControl.ControlMaterial.getElement(c.id).Description
-                btnBox.Und.Text = mControl.ControlMaterial.getElement(c.id).Und
-                btnBox.Codigo.Text = mControl.ControlMaterial.getElement(c.id).CodigoCliente
-                btnBox.FCodigo.Text = mControl.ControlMaterial.getElement(c.id).CodigoFornecedor
-                btnBox.Fornecedor.Text = mControl.ControlMaterial.getElement(c.id).Fornecedor
-                btnBox.Qtd.Text = c.qtd.ToString
-                btnBox.Almo.Text = a
-                btnBox.Item.Text = cont.ToString
-                btnBox.CheckBox1.Checked = True
-                btnBox.mControl = Me.mControl
-                btnBox.VerMovBt.Visible = False
-                p.Controls.Add(btnBox)
+            If nAlmo = almo Then
+                Dim nObj As New MaterialObj_Item
+                nObj.Description.Text = mControl.ControlMaterial.getElement(c.id).Description
+                nObj.Und.Text = mControl.ControlMaterial.getElement(c.id).Und
+                nObj.Codigo.Text = mControl.ControlMaterial.getElement(c.id).CodigoCliente
+                nObj.FCodigo.Text = mControl.ControlMaterial.getElement(c.id).CodigoFornecedor
+                nObj.Fornecedor.Text = mControl.ControlMaterial.getElement(c.id).Fornecedor
+                nObj.Qtd.Text = c.qtd.ToString
+                nObj.Almo.Text = nAlmo
+                nObj.Item.Text = cont.ToString
+                nObj.CheckBox1.Checked = True
+                nObj.mControl = Me.mControl
+                nObj.VerMovBt.Visible = False
+                p.Controls.Add(nObj)
                 cont += 1
             End If
         Next c
