@@ -240,7 +240,7 @@ Public Class Main
         ' mark in step with the start screen itself.
         If ChildForm.Visible = True Then
             ChildForm.Hide()
-            Me.TelaInicialToolStripMenuItem.Checked = Not True
+            Me.TelaInicialToolStripMenuItem.Checked = False
         Else
             ' If the user closed the start screen, or Close All closed it, the form is disposed
             ' and Show fails (Mono's Show may not, so a disposed form throws first). The catch
@@ -257,7 +257,7 @@ Public Class Main
                 ChildForm.Show()
             End Try
 
-            Me.TelaInicialToolStripMenuItem.Checked = Not False
+            Me.TelaInicialToolStripMenuItem.Checked = True
         End If
 
     End Sub
@@ -273,7 +273,7 @@ Public Class Main
         Dim p As New FiltrarForm
         p.mControl = Me.mControle
         ' True switches FiltrarForm to the usage report. Left unset, it reports stock entries.
-        p.aplicType = Not False
+        p.aplicType = True
         p.Show()
     End Sub
 
