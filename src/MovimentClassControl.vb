@@ -159,7 +159,7 @@ Public Class MovimentClassControl
         Dim counter_item_add As Integer = 0
         For Each m As EntradaItemObj In F.Panel3.Controls
             If m.MatDescription.Text = "" Then
-                GoTo pass_add_next
+                Continue For
             End If
             'Material não existe
             If mControl().ControlMaterial.Exist(m.MatDescription.Text) = False Then
@@ -197,7 +197,6 @@ Public Class MovimentClassControl
                     counter_item_add += 1
                 End If
             Next
-pass_add_next:
         Next
 
         If counter_item_add = 0 Then
@@ -225,7 +224,7 @@ pass_add_next:
         '***
         For Each m As EntradaItemObj In f.Panel3.Controls
             If m.MatDescription.Text = "" Then
-                GoTo pass_add_next
+                Continue For
             End If
 
             For Each u As UserControl1 In m.Panel1.Controls
@@ -240,7 +239,6 @@ pass_add_next:
                     Next
                 End If
             Next
-pass_add_next:
         Next
 
         ' Once the panel is cleared, saving again fails validation with no items, so the same
