@@ -55,7 +55,6 @@ Public Class EntradaForm
         Dim startX As Double = e.MarginBounds.Left
         Dim endX As Double = e.MarginBounds.Right
         Dim startY As Double = 0
-        Dim endY As Double = 0
         startY = pos.Y
         e.Graphics.DrawLine(linePen, New Point(startX, startY), New Point(endX, startY))
         startY += 2
@@ -95,9 +94,7 @@ Public Class EntradaForm
 
         Dim startX As Double = e.MarginBounds.Left
         Dim endX As Double = e.MarginBounds.Right
-        Dim PageWidth As Double = e.PageSettings.PaperSize.Width
         Dim startY As Double = 0
-        Dim endY As Double = 0
         startY = pos.Y
         e.Graphics.DrawLine(linePen, New Point(startX, startY), New Point(endX, startY))
         startY += 2
@@ -146,8 +143,7 @@ Public Class EntradaForm
     Private printedItems As Integer = 0
 
     Private Sub PrintDoc_PrintPage_1(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
-        Dim PageTop As Double = e.MarginBounds.Top
-        Dim PointY As Double = PageTop
+        Dim PointY As Double = e.MarginBounds.Top
         PointY = Me.PrintHeader(Me, New Point(0, PointY), e)
         Dim firstY As Double = PointY
 

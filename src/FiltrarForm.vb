@@ -92,19 +92,13 @@ Public Class FiltrarForm
             ' Entries are picked by the warehouse named on the entry, but a row is shown only when
             ' its item's own warehouse description also equals the chosen text.
             If nAlmo = almo Then
-                Dim nItem As String = mControl.ControlMaterial.getElement(element.id).Description
-                Dim nUnd As String = mControl.ControlMaterial.getElement(element.id).Und
-                Dim nCodigo As String = mControl.ControlMaterial.getElement(element.id).CodigoCliente
-                Dim nFCodigo As String = mControl.ControlMaterial.getElement(element.id).CodigoFornecedor
-                Dim nFornecedor As String = mControl.ControlMaterial.getElement(element.id).Fornecedor
-                Dim nQtd As String = element.qtd.ToString
                 Dim nObj As New MaterialObj_Item
-                nObj.Description.Text = nItem
-                nObj.Und.Text = nUnd
-                nObj.Codigo.Text = nCodigo
-                nObj.FCodigo.Text = nFCodigo
-                nObj.Fornecedor.Text = nFornecedor
-                nObj.Qtd.Text = nQtd
+                nObj.Description.Text = mControl.ControlMaterial.getElement(element.id).Description
+                nObj.Und.Text = mControl.ControlMaterial.getElement(element.id).Und
+                nObj.Codigo.Text = mControl.ControlMaterial.getElement(element.id).CodigoCliente
+                nObj.FCodigo.Text = mControl.ControlMaterial.getElement(element.id).CodigoFornecedor
+                nObj.Fornecedor.Text = mControl.ControlMaterial.getElement(element.id).Fornecedor
+                nObj.Qtd.Text = element.qtd.ToString
                 nObj.Almo.Text = nAlmo
                 nObj.Item.Text = item_.ToString
                 nObj.CheckBox1.Checked = True
@@ -173,19 +167,13 @@ Public Class FiltrarForm
         For Each element As mItem In mItens
             Dim nAlmo As String = mControl.ControlAlmoxarifado.getElement(element.id_almo).Description
             If nAlmo = almo Then
-                Dim nItem As String = mControl.ControlMaterial.getElement(element.id).Description
-                Dim nUnd As String = mControl.ControlMaterial.getElement(element.id).Und
-                Dim nCodigo As String = mControl.ControlMaterial.getElement(element.id).CodigoCliente
-                Dim nFCodigo As String = mControl.ControlMaterial.getElement(element.id).CodigoFornecedor
-                Dim nFornecedor As String = mControl.ControlMaterial.getElement(element.id).Fornecedor
-                Dim nQtd As String = element.qtd.ToString
                 Dim nObj As New MaterialObj_Item
-                nObj.Description.Text = nItem
-                nObj.Und.Text = nUnd
-                nObj.Codigo.Text = nCodigo
-                nObj.FCodigo.Text = nFCodigo
-                nObj.Fornecedor.Text = nFornecedor
-                nObj.Qtd.Text = nQtd
+                nObj.Description.Text = mControl.ControlMaterial.getElement(element.id).Description
+                nObj.Und.Text = mControl.ControlMaterial.getElement(element.id).Und
+                nObj.Codigo.Text = mControl.ControlMaterial.getElement(element.id).CodigoCliente
+                nObj.FCodigo.Text = mControl.ControlMaterial.getElement(element.id).CodigoFornecedor
+                nObj.Fornecedor.Text = mControl.ControlMaterial.getElement(element.id).Fornecedor
+                nObj.Qtd.Text = element.qtd.ToString
                 nObj.Almo.Text = nAlmo
                 nObj.Item.Text = item_.ToString
                 nObj.CheckBox1.Checked = True

@@ -39,7 +39,7 @@ Public Class MovForm
     Sub Organizar(ByVal p As Panel)
         ' esta sub serve pra organizar
         p.AutoScroll = False
-        Dim loc As Integer = Nothing  ' posições alinhadas
+        Dim loc As Integer = 0  ' posições alinhadas
         ' Stacks the controls top to bottom with a 4 px gap: heights 30 and 50 give Y 0 and 34.
         For Each k As Control In p.Controls
             k.Location = New Point(k.Location.X, loc)
@@ -63,8 +63,7 @@ Public Class MovForm
     ''' </summary>
     Private Sub PrintDoc_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
 
-        Dim margin As Double = e.MarginBounds.Top
-        Dim nextY As Double = margin
+        Dim nextY As Double = e.MarginBounds.Top
         ' Each print function returns the Y where the next block starts.
         nextY = PrintHeader(Me, New Point(0, CInt(nextY)), e)
         Dim firstY As Double = nextY
@@ -141,7 +140,6 @@ Public Class MovForm
         Dim linePen As Pen = New Pen(Color.Black)
         Dim margin As Double = e.MarginBounds.Left
         Dim marginRight As Double = e.MarginBounds.Right
-        Dim PaperX As Double = e.PageSettings.PaperSize.Width
 
         Dim nextY As Double = 0.0
         Dim str As String

@@ -99,7 +99,6 @@ Public Class MovimentClassControl
         Public cout As Integer
 
         Public Sub New(ByVal d As String)
-            cout = 0
             description = d
             cout = 1
         End Sub
