@@ -65,16 +65,16 @@ Public Class MovForm
 
         Dim nextY As Double = e.MarginBounds.Top
         ' Each print function returns the Y where the next block starts.
-        nextY = PrintHeader(Me, New Point(0, CInt(nextY)), e)
+        nextY = PrintHeader(Me, New Point(0, nextY), e)
         Dim firstY As Double = nextY
 
         For Each k As EntradaItemObj In Panel3.Controls
             If Panel3.Controls.IndexOf(k) >= printedItems Then
-                If nextY > firstY And EntradaForm.ItemBottom(e.Graphics, Function() PrintItem(k, New Point(0, CInt(nextY)), e)) > e.MarginBounds.Bottom Then
+                If nextY > firstY And EntradaForm.ItemBottom(e.Graphics, Function() PrintItem(k, New Point(0, nextY), e)) > e.MarginBounds.Bottom Then
                     e.HasMorePages = True
                     Return
                 End If
-                nextY = PrintItem(k, New Point(0, CInt(nextY)), e)
+                nextY = PrintItem(k, New Point(0, nextY), e)
                 printedItems += 1
             End If
         Next
@@ -99,31 +99,31 @@ Public Class MovForm
 
         ' draw header line
         nextY = pos.Y
-        e.Graphics.DrawLine(linePen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
+        e.Graphics.DrawLine(linePen, New Point(margin, nextY), New Point(marginRight, nextY))
         ' offset a little before printing text
         nextY += 2
 
         ' draw header text
         str = item.tipoEntrada.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin, nextY, strFormat)
         nextY += lineFont.GetHeight(e.Graphics) + 2
 
         str = "Data: " & item.Data.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin, nextY, strFormat)
         nextY += lineFont.GetHeight(e.Graphics)
 
         lineFont = New Font("Arial", 8)
 
         str = "Almoxaridado de Origem: " & item.Almo_Origem.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin, nextY, strFormat)
         nextY += lineFont.GetHeight(e.Graphics)
 
         str = "Almoxaridado de Destino: " & item.Almo_Destino.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin, nextY, strFormat)
         nextY += lineFont.GetHeight(e.Graphics)
 
         nextY += 6
@@ -147,14 +147,14 @@ Public Class MovForm
 
         ' draw header line
         nextY = pos.Y
-        e.Graphics.DrawLine(linePen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
+        e.Graphics.DrawLine(linePen, New Point(margin, nextY), New Point(marginRight, nextY))
         ' offset a little before printing text
         nextY += 2
 
         ' draw header text
         str = item.CodText.Text & " - " & item.MatDescription.Text
         strFormat = New StringFormat()
-        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), strFormat)
+        e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin, nextY, strFormat)
         nextY += lineFont.GetHeight(e.Graphics)
 
         lineFont = New Font("Arial", 8)
@@ -164,16 +164,16 @@ Public Class MovForm
         For Each k As UserControl1 In item.Panel1.Controls
             nextY += 4
             str = "Múltipo de Embalagem: " & k.multiploEmbalagem.Text
-            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin, nextY, New StringFormat())
 
             str = "Qtd. de Palhetes: " & k.qtdPalhetes.Text
-            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin + 200), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin + 200, nextY, New StringFormat())
 
             str = "Total: " & k.TextBox1.Text
-            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin + 400), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin + 400, nextY, New StringFormat())
 
             str = k.Unidade.Text
-            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, CSng(margin + 480), CSng(nextY), New StringFormat())
+            e.Graphics.DrawString(str, lineFont, System.Drawing.Brushes.Black, margin + 480, nextY, New StringFormat())
 
             nextY += lineFont.GetHeight(e.Graphics)
         Next
@@ -182,7 +182,7 @@ Public Class MovForm
         ' draw line
         nextY += 2
 
-        e.Graphics.DrawLine(linePen, New Point(CInt(margin), CInt(nextY)), New Point(CInt(marginRight), CInt(nextY)))
+        e.Graphics.DrawLine(linePen, New Point(margin, nextY), New Point(marginRight, nextY))
         Return nextY
     End Function
 
