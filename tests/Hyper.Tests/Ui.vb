@@ -65,6 +65,10 @@ Public Module Ui
                         End If
                     Else
                         seen.Add(f.Text)
+                        ' Painted first: Mono's print preview renders its pages on its first paint.
+                        For Each c As Control In f.Controls
+                            c.Refresh()
+                        Next
                         If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
                     End If
                 Next
