@@ -36,12 +36,12 @@ Public Class AplicMatClassControl
     ''' destination is an equipment description, which Validar checks against
     ''' ControlTipoEquipamento.
     ''' </summary>
-    Public Overloads Function Add(ByVal tipo As String, ByVal data As String, ByVal almoxarifadoOrigem As String, ByVal almoxarifadoDestino As String) As Integer
+    Public Overloads Function Add(ByVal tipo As String, ByVal data As String, ByVal almoxarifadoOrigem As String, ByVal equipamentoDestino As String) As Integer
         Dim newID As Integer = 0
         newID = getNewID()
         Dim it As New AplicClass(newID, mControl)
         it.AlmoxarifadoOrigem = almoxarifadoOrigem
-        it.EquipamentoDestino = almoxarifadoDestino
+        it.EquipamentoDestino = equipamentoDestino
         it.Data = data
         it.Description = tipo
         Add(it)

@@ -93,18 +93,18 @@ Public Class EntradaItemObj
             ' Item lists 5/10, 5/10, 5/10 and 5/25 become two groups: multiplo 10 with qtd 3, and
             ' multiplo 25 with qtd 1.
             If i.Almoxarifado = AlmoxarifadoOrigem Then
-                Dim x As Boolean = True
-                For Each p As mItem In listam
-                    If p.id_mat = i.ID_Material And p.multiplo = i.Quantidade Then
+                Dim novoGrupo As Boolean = True
+                For Each grupo As mItem In listam
+                    If grupo.id_mat = i.ID_Material And grupo.multiplo = i.Quantidade Then
 
 
-                        p.qtd += 1
-                        x = False
+                        grupo.qtd += 1
+                        novoGrupo = False
                     End If
 
                 Next
 
-                If x = True Then
+                If novoGrupo = True Then
                     listam.Add(New mItem(i.ID_Material, i.Quantidade))
                 End If
             End If
